@@ -44,6 +44,9 @@ Public Class VTextBox
         ' the text.
         W = Label1.Width
         H = Label1.Height
+        ' Under Mono an empty label measures 0 wide, and a bitmap can't be; a blank square one line
+        ' high stays big enough to double-click.
+        If W = 0 Then W = H
         Dim apoint As Drawing.Font = TextBox1.Font
         Dim bm As Bitmap = New Bitmap(W, H)
         Using g As Graphics = Graphics.FromImage(bm)

@@ -87,4 +87,16 @@ Public Class VTextBoxTests
         Assert.True(picture.Height > before.Height)
         Assert.Equal(picture.Size, picture.Image.Size)
     End Sub
+
+    <Fact>
+    Public Sub ClearedTextLeavesBlankPictureThatRedrawsLater()
+        Dim vt = Hosted()
+        Dim picture = Child(Of PictureBox)(vt)
+        Dim textBox = Child(Of TextBox)(vt)
+        textBox.Text = ""
+        Assert.Equal(0, DarkPixels(picture))
+        Assert.True(picture.Width > 1 AndAlso picture.Height > 1)
+        textBox.Text = "Hi"
+        Assert.True(DarkPixels(picture) > 0)
+    End Sub
 End Class
