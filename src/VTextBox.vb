@@ -62,7 +62,10 @@ Public Class VTextBox
         PictureBox2.Width = H
         PictureBox2.Height = W
         PictureBox2.Top = 0
+        ' the bitmap drawn before this one is no longer shown; free it
+        Dim old As Image = PictureBox2.Image
         PictureBox2.Image = bm
+        If old IsNot Nothing Then old.Dispose()
         PictureBox2.BackgroundImageLayout = ImageLayout.Center
     End Sub
 
