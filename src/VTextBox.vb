@@ -47,12 +47,11 @@ Public Class VTextBox
         ' Under Mono an empty label measures 0 wide, and a bitmap can't be; a blank square one line
         ' high stays big enough to double-click.
         If W = 0 Then W = H
-        Dim apoint As Drawing.Font = TextBox1.Font
         Dim bm As Bitmap = New Bitmap(W, H)
         Using g As Graphics = Graphics.FromImage(bm)
             Dim rect As New Rectangle(0, 0, W, H)
             g.FillRectangle(Brushes.White, rect)
-            g.DrawString(TextBox1.Text.ToString, apoint, Brushes.Black, rect)
+            g.DrawString(TextBox1.Text, TextBox1.Font, Brushes.Black, rect)
         End Using
         ' Rotating 270 degrees turns the W by H bitmap into H by W, so the text reads bottom to
         ' top and the box sizes are swapped; the default 55 by 14 label gives a picture 14 wide
